@@ -56,9 +56,9 @@ Public Class frmManageRepository
             Me.lstvDetails.Items.Clear()
 
             For Each sRepositoryFilename In sRepositoryFiles
-                ' Strips the folder and extension, so C:\ads\cars.rep becomes cars.rep and then
-                ' cars.
-                sRepositoryName = sRepositoryFilename.Substring(sRepositoryFilename.LastIndexOf("\") + 1)
+                ' Strips the folder (up to the last \ or /, as Mono returns /) and extension, so
+                ' C:\ads\cars.rep or repository/cars.rep becomes cars.rep and then cars.
+                sRepositoryName = sRepositoryFilename.Substring(sRepositoryFilename.LastIndexOfAny(New Char() {"\"c, "/"c}) + 1)
                 sRepositoryName = sRepositoryName.Replace(".rep", "")
 
                 oItem = Me.lstvDetails.Items.Add(sRepositoryName)
