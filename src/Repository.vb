@@ -46,7 +46,7 @@ Public Class Repository
         If repo = "" Then
             Return False
         Else
-            _path = My.Settings.repositoryPath + "\" + repo + ".rep"
+            _path = My.Settings.repositoryPath + IO.Path.DirectorySeparatorChar + repo + ".rep"
             If IO.File.Exists(_path) Then
                 _name = repo
                 ' The file length is divided by 1024 and rounded by CInt, so 2560 bytes (2.5)
@@ -65,7 +65,7 @@ Public Class Repository
     ''' </summary>
     Public Function Add(ByVal repoName As String, ByVal keyWords() As String) As Boolean
         Dim tmpRepoPath As String
-        tmpRepoPath = My.Settings.repositoryPath + "\" + repoName + ".rep"
+        tmpRepoPath = My.Settings.repositoryPath + IO.Path.DirectorySeparatorChar + repoName + ".rep"
         If IO.File.Exists(tmpRepoPath) Then
             Return False
         Else

@@ -32,14 +32,28 @@ Public Module Runner
                         Console.WriteLine("PASS " & t.Name & "." & m.Name)
                     Catch ex As TargetInvocationException
                         failed += 1
-                        Console.WriteLine("FAIL " & t.Name & "." & m.Name & ": " & ex.InnerException.ToString())
+                        Console.WriteLine("FAIL " & t.Name & "." & m.Name & ": " & Describe(ex.InnerException) & vbLf & "Messages: " & String.Join(" / ", UI.Messages))
                     End Try
                 Next
             Next
         Finally
-            Site.Kill()
+            If Not Site.HasExited Then Site.Kill()
         End Try
         Console.WriteLine(passed & " passed, " & failed & " failed")
-        Return If(failed = 0, 0, 1)
+        Console.Out.Flush()
+        ' Mono's finalizer of a closed dialog can throw at shutdown, so leave without finalizers.
+        _exit(If(failed = 0, 0, 1))
+        Return 1
+    End Function
+
+    <Runtime.InteropServices.DllImport("libc")> Private Sub _exit(ByVal code As Integer)
+    End Sub
+
+    Private Function Describe(ByVal ex As Exception) As String
+        Try
+            Return ex.ToString()
+        Catch
+            Return ex.GetType().Name & ": " & ex.Message
+        End Try
     End Function
 End Module
