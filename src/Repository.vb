@@ -33,7 +33,7 @@ Public Class Repository
             End If
         End Get
     End Property
-    <Description("Keywords listed in repository"), [ReadOnly](False), Category("Keywords"), DisplayName("Keywords"), Browsable(True)> Public Property KeyWords() As String()
+    <Description("Keywords listed in repository"), [ReadOnly](False), Category("Keywords"), DisplayName("Keyword List"), Browsable(True)> Public Property KeyWords() As String()
         Get
             Return _keyWords
         End Get

@@ -256,7 +256,7 @@ Partial Class frmCreateAccount
         Me.Name = "frmCreateAccount"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Account"
         Me.ResumeLayout(False)
         Me.PerformLayout()

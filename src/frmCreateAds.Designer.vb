@@ -359,7 +359,7 @@ Partial Class frmCreateAds
         Me.Name = "frmCreateAds"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Ad"
         CType(Me.nudPrice, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudAge, System.ComponentModel.ISupportInitialize).EndInit()

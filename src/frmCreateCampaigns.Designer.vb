@@ -265,7 +265,7 @@ Partial Class frmCreateCampaigns
         Me.Name = "frmCreateCampaigns"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Campaign"
         CType(Me.nudIntervalBetweenPosts, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

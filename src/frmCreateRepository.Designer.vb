@@ -129,7 +129,7 @@ Partial Class frmCreateRepository
         Me.Name = "frmCreateRepository"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Repository"
         Me.ResumeLayout(False)
         Me.PerformLayout()

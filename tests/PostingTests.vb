@@ -42,8 +42,17 @@ Imports Talvavex
         id = Fixtures.NewCampaign("Lamps", Today, Today)
         Fixtures.Link(id, Fixtures.NewAd("Desk lamp", ""), Fixtures.NewAccount("lamps@example.org"), 22)
         StringAssert.Contains("MISSING_FIELD", Log(StartFromMonitor("Lamps")))
+        id = Fixtures.NewCampaign("Videos", Today, Today)
+        Dim adID = Fixtures.NewAd("Film night", "Popcorn")
+        Dim ad As New Ads
+        ad.LoadByPrimaryKey(adID) : ad.FldYouTubeURL = "http://example.org/clip" : ad.Save()
+        Fixtures.Link(id, adID, Fixtures.NewAccount("videos@example.org"), 22)
+        StringAssert.Contains("MISSING_FIELD: Sorry, that YouTube URL", Log(StartFromMonitor("Videos")))
         Dim hist As New PostHistory
         hist.Where.FldCamaignTitle.Value = "Lamps"
+        Assert.IsFalse(hist.Query.Load())
+        hist = New PostHistory
+        hist.Where.FldCamaignTitle.Value = "Videos"
         Assert.IsFalse(hist.Query.Load())
     End Sub
 
@@ -64,12 +73,27 @@ Imports Talvavex
         Dim frm As New frmMain
         frm.Show()
         UI.Pump(200)
-        Dim queue = DirectCast(GetType(frmMain).GetField("_queCampaignsToRun", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), Queue).Cast(Of Integer)().ToList()
-        frm._tmrController.Enabled = False
-        frm.Dispose()
+        Dim queued = DirectCast(GetType(frmMain).GetField("_queCampaignsToRun", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), Queue)
+        Dim queue = queued.Cast(Of Integer)().ToList()
         CollectionAssert.IsSubsetOf(due, queue)
         CollectionAssert.IsEmpty(notDue.Intersect(queue))
         Assert.IsFalse(queue.Contains(Fixtures.NewCampaign("probe", Today, Today) - 1))
+
+        ' A tick starts one queued campaign, and none while three runs are going.
+        Dim tick = GetType(frmMain).GetMethod("_tmrController_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim logs = Function() Talvavex.My.MyProject.Forms.frmMainMDI.MdiChildren.OfType(Of frmLog)().Count()
+        Dim before = logs()
+        frmMain.ThreadsCounter = 3
+        queued.Clear()
+        queued.Enqueue(due(0))
+        tick.Invoke(frm, {Nothing, EventArgs.Empty})
+        Assert.AreEqual(before, logs())
+        frmMain.ThreadsCounter = 0
+        tick.Invoke(frm, {Nothing, EventArgs.Empty})
+        Assert.AreEqual(before + 1, logs())
+        Assert.AreEqual(0, frmMain.ThreadsCounter)
+        frm._tmrController.Enabled = False
+        frm.Dispose()
     End Sub
 
     <Test> Public Sub TrialOverRefusesStartAndEnqueue()

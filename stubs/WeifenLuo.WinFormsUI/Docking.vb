@@ -22,8 +22,8 @@ Namespace WeifenLuo.WinFormsUI
         Public Overloads Sub Show(ByVal dockManager As DockManager)
             MdiParent = dockManager.FindForm()
             Show()
-            If ShowHint = DockState.Document Then WindowState = FormWindowState.Maximized
             Activate()
+            If ShowHint = DockState.Document Then WindowState = FormWindowState.Maximized
         End Sub
 
         Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
