@@ -54,9 +54,9 @@ Public Class frmCreateCampaigns
                 _id = 0
             End If
 
-            Dim linkedAds As List(Of Integer) = LoadLinks(New CampaignAds, "FldAdID")
-            Dim linkedAccounts As List(Of Integer) = LoadLinks(New CampaignAccounts, "FldAccountID")
-            Dim linkedSites As List(Of Integer) = LoadLinks(New CampaignSiteID, "FldSiteID")
+            Dim linkedAds As List(Of Integer) = LoadLinks(New CampaignAds, "FldAdID", _id)
+            Dim linkedAccounts As List(Of Integer) = LoadLinks(New CampaignAccounts, "FldAccountID", _id)
+            Dim linkedSites As List(Of Integer) = LoadLinks(New CampaignSiteID, "FldSiteID", _id)
 
             Dim ads As New Ads
             If ads.LoadAll() Then
@@ -108,13 +108,13 @@ Public Class frmCreateCampaigns
     End Sub
 
     ''' <summary>
-    ''' The IDs in one column of this campaign's rows of a link table (CampaignAds,
+    ''' The IDs in one column of a campaign's rows of a link table (CampaignAds,
     ''' CampaignAccounts or CampaignSiteID); none for a new campaign.
     ''' </summary>
-    Private Function LoadLinks(ByVal links As Object, ByVal column As String) As List(Of Integer)
+    Friend Shared Function LoadLinks(ByVal links As Object, ByVal column As String, ByVal campaignID As Integer) As List(Of Integer)
         Dim ids As New List(Of Integer)
-        If _id = 0 Then Return ids
-        links.Where.FldCampaignID.Value = _id
+        If campaignID = 0 Then Return ids
+        links.Where.FldCampaignID.Value = campaignID
         If links.Query.Load() Then
             links.Rewind()
             Do

@@ -33,37 +33,22 @@ Public Class frmLog
             AddLine("Campaign: " & camp.FldTitle)
 
             Dim adsList As New List(Of Ads)
-            Dim campAds As New CampaignAds
-            campAds.Where.FldCampaignID.Value = _id
-            If campAds.Query.Load() Then
-                Do
-                    Dim ad As New Ads
-                    If ad.LoadByPrimaryKey(campAds.FldAdID) Then adsList.Add(ad)
-                Loop While campAds.MoveNext
-            End If
+            For Each adID As Integer In frmCreateCampaigns.LoadLinks(New CampaignAds, "FldAdID", _id)
+                Dim ad As New Ads
+                If ad.LoadByPrimaryKey(adID) Then adsList.Add(ad)
+            Next
 
             Dim accList As New List(Of Accounts)
-            Dim campAccounts As New CampaignAccounts
-            campAccounts.Where.FldCampaignID.Value = _id
-            If campAccounts.Query.Load() Then
-                Do
-                    Dim acc As New Accounts
-                    If acc.LoadByPrimaryKey(campAccounts.FldAccountID) Then accList.Add(acc)
-                Loop While campAccounts.MoveNext
-            End If
+            For Each accountID As Integer In frmCreateCampaigns.LoadLinks(New CampaignAccounts, "FldAccountID", _id)
+                Dim acc As New Accounts
+                If acc.LoadByPrimaryKey(accountID) Then accList.Add(acc)
+            Next
             If accList.Count = 0 Then
                 AddLine(My.Resources.msgErrorLoadAccount)
                 Exit Sub
             End If
 
-            Dim sites As New List(Of Integer)
-            Dim campSites As New CampaignSiteID
-            campSites.Where.FldCampaignID.Value = _id
-            If campSites.Query.Load() Then
-                Do
-                    sites.Add(campSites.FldSiteID)
-                Loop While campSites.MoveNext
-            End If
+            Dim sites As List(Of Integer) = frmCreateCampaigns.LoadLinks(New CampaignSiteID, "FldSiteID", _id)
             If sites.Count = 0 Then
                 AddLine(My.Resources.msgErrorLoadCampaignSites)
                 Exit Sub
