@@ -91,7 +91,7 @@ Public Class frmMain
             ' product link and adds nothing.
             If My.Settings.postingCounter > 10 Then
                 MessageBox.Show(My.Resources.msgTrialPeriod, My.Resources.hdrTrialPeriod, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-                Process.Start(My.Settings.egyProducts)
+                OpenURL(My.Settings.egyProducts)
                 Exit Sub
             End If
             ' enqueue campaign
@@ -120,7 +120,7 @@ Public Class frmMain
         Try
             If My.Settings.postingCounter > 10 Then
                 MessageBox.Show(My.Resources.msgTrialPeriod, My.Resources.hdrTrialPeriod, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-                Process.Start(My.Settings.egyProducts)
+                OpenURL(My.Settings.egyProducts)
                 Exit Sub
             End If
 

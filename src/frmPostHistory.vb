@@ -169,8 +169,7 @@ Public Class frmPostHistory
 
     ''' <summary>
     ''' Also runs on double-click. The first selected reference is escaped and appended to the
-    ''' usrSearchURL setting, and Process.Start hands that string to the shell, which opens a URL in
-    ''' the default browser.
+    ''' usrSearchURL setting, and OpenURL opens that address in the desktop's browser.
     ''' </summary>
     Private Sub btnGoTo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuGoTo.Click, lstvHistory.DoubleClick
         Try
@@ -179,7 +178,7 @@ Public Class frmPostHistory
                 Exit Sub
             End If
             Dim adID As String = My.Settings.usrSearchURL & Uri.EscapeDataString(lstvHistory.SelectedItems(0).SubItems(0).Text)
-            System.Diagnostics.Process.Start(adID)
+            OpenURL(adID)
         Catch ex As Exception
             errReporting(ex)
         End Try

@@ -37,4 +37,19 @@ Public Module Fixtures
     Public Function Titles(ByVal list As ListView) As List(Of String)
         Return list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
     End Function
+
+    ''' <summary>Runs the action with an xdg-open first on PATH that records its arguments; returns what it got.</summary>
+    Public Function Opened(ByVal act As Action) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "bin"), record = IO.Path.Combine(dir, "opened")
+        If Not IO.Directory.Exists(dir) Then
+            IO.Directory.CreateDirectory(dir)
+            IO.File.WriteAllText(IO.Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & record & """" & vbLf)
+            Process.Start("chmod", "+x """ & IO.Path.Combine(dir, "xdg-open") & """").WaitForExit()
+            Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        End If
+        IO.File.Delete(record)
+        act()
+        UI.Pump(1000)
+        Return If(IO.File.Exists(record), IO.File.ReadAllText(record).Trim(), "")
+    End Function
 End Module

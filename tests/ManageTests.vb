@@ -215,4 +215,22 @@ Imports Talvavex
         CollectionAssert.AreEqual({"895", "898", "902"}, view(False, False))
         frm.Dispose()
     End Sub
+
+    <Test> Public Sub PostHistoryGoToOpensTheReferenceOnTheSite()
+        Dim h As New PostHistory
+        h.AddNew()
+        h.FldRefNumber = 777 : h.FldDate = Today : h.FldAdTitle = "t" : h.FldAccountName = "a" : h.FldCamaignTitle = "c"
+        h.Save()
+        Dim frm As New frmPostHistory
+        frm.Show()
+        UI.Pump(300)
+        UI.Messages.Clear()
+        Assert.AreEqual("", Fixtures.Opened(Sub() frm.mnuGoTo.PerformClick()))
+        CollectionAssert.AreEqual({"Please select Advert"}, UI.Messages)
+        UI.Messages.Clear()
+        frm.lstvHistory.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "777").Selected = True
+        Assert.AreEqual(Talvavex.My.Settings.usrSearchURL & "777", Fixtures.Opened(Sub() frm.mnuGoTo.PerformClick()))
+        CollectionAssert.IsEmpty(UI.Messages)
+        frm.Dispose()
+    End Sub
 End Class

@@ -107,8 +107,11 @@ Imports Talvavex
             UI.Messages.Clear()
             Dim monitor = Talvavex.My.MyProject.Forms.frmMain
             monitor.lstvCampaigns.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Bikes").Selected = True
-            monitor.StartToolStripMenuItem.PerformClick()
-            monitor.EnqueuToolStripMenuItem.PerformClick()
+            Dim opened = Fixtures.Opened(Sub()
+                                             monitor.StartToolStripMenuItem.PerformClick()
+                                             monitor.EnqueuToolStripMenuItem.PerformClick()
+                                         End Sub)
+            Assert.AreEqual(Talvavex.My.Settings.egyProducts & vbLf & Talvavex.My.Settings.egyProducts, opened)
             Assert.AreEqual(2, UI.Messages.Where(Function(m) m = Talvavex.My.Resources.msgTrialPeriod).Count())
             Assert.AreEqual(windows, mdi.MdiChildren.OfType(Of frmLog)().Count())
             Dim queue = DirectCast(GetType(frmMain).GetField("_queCampaignsToRun", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(monitor), Queue)
