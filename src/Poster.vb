@@ -128,8 +128,8 @@ Public Class Poster
     End Sub
     ''' <summary>
     ''' Builds a key=value body from _content and posts it. For example, {title: "Bike", action:
-    ''' "preview"} becomes "title=Bike&amp;action=preview". Pairs are joined as given, and the
-    ''' function returns False when there is no content.
+    ''' "preview"} becomes "title=Bike&amp;action=preview". Names and values are URL-encoded (UTF-8),
+    ''' and the function returns False when there is no content.
     ''' </summary>
     Private Function PreparePosting() As Boolean
         If _content Is Nothing Then Return False
@@ -142,7 +142,7 @@ Public Class Poster
         ' between runs.
         For Each i In _content.Keys
             ReDim Preserve z(c)
-            z(c) = i.ToString & "=" & _content.Item(i).ToString
+            z(c) = Net.WebUtility.UrlEncode(i.ToString) & "=" & Net.WebUtility.UrlEncode(_content.Item(i).ToString)
             c += 1
         Next
         If IsArray(z) Then
@@ -161,6 +161,7 @@ Public Class Poster
         Return False
     End Function
     Private Sub initiateTimer()
+        If _timer IsNot Nothing Then _timer.Dispose()
         _timer = New Timer
         _timer.Interval = 1000
         _timer.Start()
@@ -213,9 +214,9 @@ Public Class Poster
                 _isRunning = False
                 Exit Sub
             End If
-            ' Errors set by DocumentCompleted (NO_PAGE, MISSING_FIELD) end the run here without
-            ' changing IsRunning.
+            ' Errors set by DocumentCompleted (NO_PAGE, MISSING_FIELD) end the run here.
             If Not _ErrorType = ErrorsTypes.NO_ERROR Then
+                _isRunning = False
                 Exit Sub
             End If
 
@@ -240,6 +241,7 @@ Public Class Poster
                 Exit Sub
             End If
             If Not _ErrorType = ErrorsTypes.NO_ERROR Then
+                _isRunning = False
                 Exit Sub
             End If
 
@@ -266,6 +268,7 @@ Public Class Poster
                 Exit Sub
             End If
             If Not _ErrorType = ErrorsTypes.NO_ERROR Then
+                _isRunning = False
                 Exit Sub
             End If
         End While
@@ -294,8 +297,8 @@ Public Class Poster
     End Sub
 
     ''' <summary>
-    ''' Maps a form field name to a value from the account, advert or region. Unknown names, and
-    ''' booleans that are False, give "", which makes the caller keep the page's own value.
+    ''' Maps a form field name to a value from the account, advert or region. Unknown names give
+    ''' Nothing, which makes the caller keep the page's own value; booleans that are False give "".
     ''' </summary>
     Private Function getValue(ByVal key As String) As String
         Dim value As String = ""
@@ -379,7 +382,7 @@ Public Class Poster
             Case "room_type"
                 value = CStr(_advertise.FldRoomType + 1)
             Case "price_frequency"
-                If _advertise.FldFrequency = Ads.PriceFrequency.pcm Then
+                If _advertise.FldFrequency = Ads.PriceFrequency.pw Then
                     value = "w"
                 Else
                     value = "wcm"
@@ -393,7 +396,7 @@ Public Class Poster
             Case "posting_cat"
                 value = CStr(_siteId)
             Case Else
-                value = ""
+                value = Nothing
 
         End Select
         Return value
@@ -412,8 +415,7 @@ Public Class Poster
         Dim tmptbl As New Hashtable
         Dim TmpFldStr, TmpFldVal, TmpLocStr As String
         Dim tmpFld As New Hashtable
-        ' Hashtable.Add throws on a repeated key, so no two elements across the four loops may
-        ' share a Name.
+        ' Elements that share a Name (or have none) keep the last one's value.
         For Each el As HtmlElement In _wBrowser.Document.Forms(0).GetElementsByTagName("input")
             Select Case el.GetAttribute("Name")
                 ' action_images is left out of the post, and action is forced to "preview" so the
@@ -422,38 +424,38 @@ Public Class Poster
                 Case "action"
                     TmpFldStr = "action"
                     TmpFldVal = "preview"
-                    tmpFld.Add(TmpFldStr, TmpFldVal)
+                    tmpFld(TmpFldStr) = TmpFldVal
                 Case "action_preview"
                     TmpFldStr = "action_preview"
                     TmpFldVal = "true"
-                    tmpFld.Add(TmpFldStr, TmpFldVal)
+                    tmpFld(TmpFldStr) = TmpFldVal
                 Case Else
                     TmpFldStr = el.GetAttribute("Name")
                     TmpFldVal = el.GetAttribute("VALUE")
-                    tmpFld.Add(TmpFldStr, TmpFldVal)
+                    tmpFld(TmpFldStr) = TmpFldVal
             End Select
         Next
         For Each el As HtmlElement In _wBrowser.Document.Forms(0).GetElementsByTagName("textarea")
             TmpFldStr = el.GetAttribute("Name")
             TmpFldVal = el.GetAttribute("VALUE")
-            tmpFld.Add(TmpFldStr, TmpFldVal)
+            tmpFld(TmpFldStr) = TmpFldVal
         Next
         For Each el As HtmlElement In _wBrowser.Document.Forms(0).GetElementsByTagName("select")
             TmpFldStr = el.GetAttribute("Name")
             TmpFldVal = el.GetAttribute("VALUE")
-            tmpFld.Add(TmpFldStr, TmpFldVal)
+            tmpFld(TmpFldStr) = TmpFldVal
         Next
         For Each el As HtmlElement In _wBrowser.Document.Forms(0).GetElementsByTagName("Button")
             TmpFldStr = el.GetAttribute("Name")
             TmpFldVal = el.GetAttribute("VALUE")
-            tmpFld.Add(TmpFldStr, TmpFldVal)
+            tmpFld(TmpFldStr) = TmpFldVal
         Next
 
-        ' A record value replaces the page value only when it is non-empty. For example, "title"
+        ' A record value replaces the page value unless the name is unmapped. For example, "title"
         ' takes the advert title, while an unmapped hidden field keeps its VALUE.
         For Each obj In tmpFld.Keys
-            TmpLocStr = getValue(obj) 'Return empty string if key is not matched 
-            If TmpLocStr.Length = 0 Then
+            TmpLocStr = getValue(obj) 'Return Nothing if key is not matched 
+            If TmpLocStr Is Nothing Then
                 tmptbl.Add(obj, tmpFld.Item(obj))
             Else
                 tmptbl.Add(obj, TmpLocStr)
@@ -476,12 +478,12 @@ Public Class Poster
         For Each el As HtmlElement In _wBrowser.Document.Forms(1).GetElementsByTagName("input")
             TmpFldStr = el.GetAttribute("Name")
             TmpFldVal = el.GetAttribute("VALUE")
-            tmpFld.Add(TmpFldStr, TmpFldVal)
+            tmpFld(TmpFldStr) = TmpFldVal
         Next
 
         For Each obj In tmpFld.Keys
-            TmpLocStr = getValue(obj) 'Return empty string if key is not matched 
-            If TmpLocStr.Length = 0 Then
+            TmpLocStr = getValue(obj) 'Return Nothing if key is not matched 
+            If TmpLocStr Is Nothing Then
                 tmptbl.Add(obj, tmpFld.Item(obj))
             Else
                 tmptbl.Add(obj, TmpLocStr)
@@ -553,12 +555,13 @@ Public Class Poster
     End Function
 
     ''' <summary>
-    ''' Stops the timer and drops the browser, the records and the form content. It relies on _timer
-    ''' existing, which Phase1 always creates.
+    ''' Stops the timer, disposes the browser and drops the records and the form content. It relies
+    ''' on _timer existing, which Phase1 always creates.
     ''' </summary>
     Public Sub PrepareFinalize()
         _timer.Enabled = False
         _timer = Nothing
+        _wBrowser.Dispose()
         _wBrowser = Nothing
         _advertise = Nothing
         _region = Nothing

@@ -24,9 +24,10 @@ Public Class Repository
     End Property
     <Category("Keywords"), Description("Number of keywords in repository"), DisplayName("Number Of Keywords"), [ReadOnly](True), Browsable(True)> Public ReadOnly Property NumberOfKeyWords() As Integer
         Get
-            ' A trailing empty line is not counted as a keyword; this needs a loaded array with at
-            ' least one entry.
-            If _keyWords(_keyWords.Length - 1) = "" Then
+            ' A trailing empty line is not counted as a keyword; an empty or unloaded list has none.
+            If _keyWords Is Nothing OrElse _keyWords.Length = 0 Then
+                Return 0
+            ElseIf _keyWords(_keyWords.Length - 1) = "" Then
                 Return _keyWords.Length - 1
             Else
                 Return _keyWords.Length

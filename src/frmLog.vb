@@ -93,6 +93,7 @@ Public Class frmLog
                         Else
                             AddLine(line & post.ErrTYPE.ToString & ": " & Shorten(post.PostError))
                         End If
+                        post.PrepareFinalize()
                     Next
                 Next
             Next

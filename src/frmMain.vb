@@ -14,9 +14,14 @@ Public Class frmMain
     Public Shared ThreadsCounter As Integer ' sets the instances of the threads
     ''' <summary>
     ''' Holds boxed Integer campaign IDs in first-in, first-out order. It can hold duplicates,
-    ''' either after the user confirms them or when a campaign is found due more than once.
+    ''' either after the user confirms them or when a campaign comes due again before it has run.
     ''' </summary>
     Dim _queCampaignsToRun As New Queue ' que campaigns to be run
+    ''' <summary>
+    ''' Time of the last queue check. A check queues the campaigns whose submission minute has come
+    ''' since then, so a late tick misses none and a second check in the same minute adds none.
+    ''' </summary>
+    Dim _lastQueueCheck As Date = Now.AddMinutes(-1)
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
@@ -125,10 +130,10 @@ Public Class frmMain
             End If
 
             If lstvCampaigns.SelectedItems.Count > 0 Then
-                ' This path does not check ThreadsCounter itself. The cap holds only because
-                ' conCampaigns_Opening disables this item.
+                ' conCampaigns_Opening disables this item at the cap; the count is checked again
+                ' after the confirmation, since a tick may have started a campaign meanwhile.
                 Dim campaignID As Integer = lstvCampaigns.SelectedItems.Item(0).SubItems(0).Tag
-                If MessageBox.Show(My.Resources.msgConfirmStartCampaign, My.Resources.msgboxConfirmTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                If MessageBox.Show(My.Resources.msgConfirmStartCampaign, My.Resources.msgboxConfirmTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes AndAlso ThreadsCounter < 3 Then
                     ' The count is raised before the window is created, so a later Opening or tick
                     ' already sees the new window.
                     ThreadsCounter += 1
@@ -207,7 +212,7 @@ Public Class frmMain
                 Exit Sub
             End If
             ' The timer stays off while the queue is checked. UpdateCampaignsQueue turns it back
-            ' on at its end, so an exception before then leaves it stopped.
+            ' on at its end, and the Catch below does so after an exception.
             _tmrController.Enabled = False
             UpdateCampaignsQueue()
             ' Starts at most one queued campaign per tick, and only when fewer than three are
@@ -215,12 +220,14 @@ Public Class frmMain
             runCampaign()
 
         Catch ex As Exception
+            _tmrController.Enabled = True
             ErrorReport.errReporting(ex)
         End Try
     End Sub
 
     Private Sub UpdateCampaignsQueue()
         Dim Camp As Campaigns
+        Dim checkTime As Date = Now
 
         ' check running campaigns
         Camp = Present()
@@ -251,16 +258,17 @@ Public Class frmMain
                 If DifInMinutes = 0 Then
                     ' send
                     Dim cmpTime As Date = FormatDateTime(CDate(Camp.FldSubmissionTime), DateFormat.ShortTime)
-                    Dim nowTime As Date = FormatDateTime(Now, DateFormat.ShortTime)
+                    Dim nowTime As Date = FormatDateTime(checkTime, DateFormat.ShortTime)
                     Dim DifInSubmissionTime As Integer = CInt(DateDiff(DateInterval.Minute, cmpTime, nowTime))
-                    ' It matches only in the exact minute of the submission time. A tick that
-                    ' misses that minute does not queue the campaign that day.
-                    If DifInSubmissionTime = 0 Then
+                    ' It matches when the submission minute is this one or one that has begun
+                    ' since the last check.
+                    If DifInSubmissionTime >= 0 AndAlso DifInSubmissionTime < DateDiff(DateInterval.Minute, _lastQueueCheck, checkTime) Then
                         _queCampaignsToRun.Enqueue(Camp.FldID)
                     End If
                 End If
             Loop While Camp.MoveNext
         End If
+        _lastQueueCheck = checkTime
         _tmrController.Enabled = True
     End Sub
 
@@ -329,8 +337,8 @@ Public Class frmMain
     Private Sub RefreshToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
         Try
             fillGroupedCampaigns()
-            ' Besides rebuilding the list, this also queues any campaign due in the current
-            ' minute.
+            ' Besides rebuilding the list, this also queues any campaign that has come due since
+            ' the last check.
             UpdateCampaignsQueue()
         Catch ex As Exception
             ErrorReport.errReporting(ex)

@@ -265,6 +265,7 @@ Public Class frmManageAds
             PropGrid.SelectedObject.save()
             Call RefreshRow()
         Catch ex As Exception
+            Call ErrorReport.errReporting(ex)
         End Try
     End Sub
 

@@ -55,6 +55,8 @@ Public Class frmManageCampaigns
                 ' The ID stored in the first sub-item's Tag is the key that delete, update and
                 ' properties read back with CType to find the record.
                 oItem.SubItems(0).Tag = oCampaigns.FldID
+                ' The other fields follow in the order RefreshRow writes them.
+                oItem.SubItems.AddRange(New String() {oCampaigns.FldDescription, oCampaigns.FldStartDate, oCampaigns.FldEndDate, oCampaigns.FldSubmissionTime, oCampaigns.FldSchedule, oCampaigns.FldIntervalBetweenPosts})
 
                 My.Application.DoEvents()
 

@@ -52,14 +52,14 @@ Public Class frmManageRepository
         ' Files matching *.rep in the configured folder are listed by bare name, and delete and
         ' properties later pass that name to LoadByRepoName.
         sRepositoryFiles = System.IO.Directory.GetFiles(My.Settings.repositoryPath, "*.rep")
+        Me.lstvDetails.Items.Clear()
         If (sRepositoryFiles.Length > 0) Then
-            Me.lstvDetails.Items.Clear()
 
             For Each sRepositoryFilename In sRepositoryFiles
                 ' Strips the folder (up to the last \ or /, as Mono returns /) and extension, so
                 ' C:\ads\cars.rep or repository/cars.rep becomes cars.rep and then cars.
                 sRepositoryName = sRepositoryFilename.Substring(sRepositoryFilename.LastIndexOfAny(New Char() {"\"c, "/"c}) + 1)
-                sRepositoryName = sRepositoryName.Replace(".rep", "")
+                sRepositoryName = sRepositoryName.Remove(sRepositoryName.Length - ".rep".Length)
 
                 oItem = Me.lstvDetails.Items.Add(sRepositoryName)
             Next
@@ -95,6 +95,7 @@ Public Class frmManageRepository
 
         newObj = New frmCreateRepository()
         newObj.ShowDialog()
+        newObj.Dispose()
         RefreshView()
     End Sub
 

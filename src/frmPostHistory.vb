@@ -66,9 +66,9 @@ Public Class frmPostHistory
         With _postHistory
             .Where.WhereClauseReset()
             ' This overload reads the pickers directly rather than date1 and date2; a From value
-            ' of 3 May 14:20 becomes 3 May 00:00.
+            ' of 3 May 14:20 becomes 3 May 00:00, and a To value of 5 May becomes 5 May 23:59:59.
             .Where.FldDate.BetweenBeginValue = dtFrom.Value.Date
-            .Where.FldDate.BetweenEndValue = dtTo.Value.Date
+            .Where.FldDate.BetweenEndValue = dtTo.Value.Date.AddDays(1).AddSeconds(-1)
             .Where.FldDate.Operator = WhereParameter.Operand.Between
             .Query.AddOrderBy(.ColumnNames.FldDate, WhereParameter.Dir.ASC)
             If .Query.Load() = True Then
@@ -148,8 +148,8 @@ Public Class frmPostHistory
                     With objPostHistory
                         .MarkAsDeleted()
                         .Save()
-                        UpdateProgress(count, tot)
                         item.Remove()
+                        UpdateProgress(count, tot)
                     End With
                 End If
             Next
@@ -242,19 +242,21 @@ Public Class frmPostHistory
 
     ''' <summary>
     ''' Runs on Validated of either picker: with both ticked, a To date earlier than From puts an
-    ''' error on dtTo and disables View. If either is unticked, nothing changes, so View keeps its
-    ''' last state.
+    ''' error on dtTo and disables View; otherwise the error is cleared and View enabled.
     ''' </summary>
     Private Sub dtTo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtTo.Validated, dtFrom.Validated
         Try
             If dtTo.Checked = True And dtFrom.Checked = True Then
-                If dtTo.Value < dtFrom.Value Then
+                If dtTo.Value.Date < dtFrom.Value.Date Then
                     ErrProvider.SetError(dtTo, "The Date of the Less than must be Greater than the date from Greater Than")
                     btnView.Enabled = False
                 Else
                     ErrProvider.SetError(dtTo, "")
                     btnView.Enabled = True
                 End If
+            Else
+                ErrProvider.SetError(dtTo, "")
+                btnView.Enabled = True
             End If
         Catch ex As Exception
             errReporting(ex)
@@ -268,13 +270,16 @@ Public Class frmPostHistory
     Private Sub dtFrom_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtTo.Validating, dtFrom.Validating
         Try
             If dtTo.Checked = True And dtFrom.Checked = True Then
-                If dtTo.Value < dtFrom.Value Then
+                If dtTo.Value.Date < dtFrom.Value.Date Then
                     ErrProvider.SetError(dtTo, "The Date of the Less than must be Greater than the date from Greater Than")
                     btnView.Enabled = False
                 Else
                     ErrProvider.SetError(dtTo, "")
                     btnView.Enabled = True
                 End If
+            Else
+                ErrProvider.SetError(dtTo, "")
+                btnView.Enabled = True
             End If
         Catch ex As Exception
             errReporting(ex)

@@ -34,6 +34,17 @@ Public Module Fixtures
         Dim cs As New CampaignSiteID : cs.AddNew() : cs.FldCampaignID = campaignID : cs.FldSiteID = siteID : cs.Save()
     End Sub
 
+    ''' <summary>Runs SQL on the program's database, as another program using the file would.</summary>
+    Public Sub Sql(ByVal text As String)
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Talvavex.My.Settings.dbConnection)
+            con.Open()
+            Using cmd = con.CreateCommand()
+                cmd.CommandText = text
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
     Public Function Titles(ByVal list As ListView) As List(Of String)
         Return list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
     End Function

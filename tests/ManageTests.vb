@@ -26,6 +26,17 @@ Imports Talvavex
         shown.FldPhoneNumber = "0123"
         GetType(frmManageAds).GetMethod("PropGrid_PropertyValueChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.PropGrid, Nothing})
         Assert.AreEqual("0123", item.SubItems(2).Text)
+        ' An edit whose save fails is reported, not dropped.
+        Fixtures.Sql("ALTER TABLE tblAccounts RENAME TO tblAccountsAway")
+        UI.Messages.Clear()
+        Try
+            shown.FldPhoneNumber = "0456"
+            GetType(frmManageAds).GetMethod("PropGrid_PropertyValueChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.PropGrid, Nothing})
+            UI.Pump(300)
+        Finally
+            Fixtures.Sql("ALTER TABLE tblAccountsAway RENAME TO tblAccounts")
+        End Try
+        Assert.AreEqual(1, UI.Messages.Count)
 
         UI.WhenOpen(Of frmCreateAccount)(Sub(d)
                                               Assert.AreEqual("0123", d.txtPhoneNumber.Text)
@@ -200,6 +211,10 @@ Imports Talvavex
             h.FldRefNumber = 900 + CInt((d - Today).TotalDays) : h.FldDate = d : h.FldAdTitle = "t" : h.FldAccountName = "a" : h.FldCamaignTitle = "c"
             h.Save()
         Next
+        Dim noon As New PostHistory
+        noon.AddNew()
+        noon.FldRefNumber = 901 : noon.FldDate = Today.AddDays(1).AddHours(12) : noon.FldAdTitle = "t" : noon.FldAccountName = "a" : noon.FldCamaignTitle = "c"
+        noon.Save()
         Dim frm As New frmPostHistory
         frm.Show()
         UI.Pump(300)
@@ -209,10 +224,17 @@ Imports Talvavex
                        frm.btnView.PerformClick()
                        Return Fixtures.Titles(frm.lstvHistory).Where(Function(r) r.StartsWith("89") OrElse r.StartsWith("90")).ToList()
                    End Function
-        CollectionAssert.AreEqual({"898", "902"}, view(True, False))
+        CollectionAssert.AreEqual({"898", "901", "902"}, view(True, False))
         CollectionAssert.AreEqual({"895", "898"}, view(False, True))
-        CollectionAssert.AreEqual({"898"}, view(True, True))
-        CollectionAssert.AreEqual({"895", "898", "902"}, view(False, False))
+        CollectionAssert.AreEqual({"898", "901"}, view(True, True))
+        CollectionAssert.AreEqual({"895", "898", "901", "902"}, view(False, False))
+        ' One day, with To set earlier in that day than From, still views the whole day.
+        frm.dtFrom.Value = Today.AddDays(1).AddHours(15) : frm.dtTo.Value = Today.AddDays(1).AddHours(9)
+        frm.dtFrom.Checked = True : frm.dtTo.Checked = True
+        GetType(frmPostHistory).GetMethod("dtTo_Validated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.dtTo, EventArgs.Empty})
+        frm.lstvHistory.Items.Clear()
+        frm.btnView.PerformClick()
+        CollectionAssert.AreEqual({"901"}, Fixtures.Titles(frm.lstvHistory))
         frm.Dispose()
     End Sub
 

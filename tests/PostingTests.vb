@@ -20,7 +20,8 @@ Imports Talvavex
 
     <Test> Public Sub StartPostsTheCampaignIntoHistory()
         Dim id = Fixtures.NewCampaign("Bikes", Today, Today)
-        Fixtures.Link(id, Fixtures.NewAd("Red bike", "A red bike, little used"), Fixtures.NewAccount("bikes@example.org"), 22)
+        Dim description = "Bell & basket, 2+2 = 4, très bon"
+        Fixtures.Link(id, Fixtures.NewAd("Red bike", description), Fixtures.NewAccount("bikes@example.org"), 22)
         Dim before = Talvavex.My.Settings.postingCounter
         Dim frm = StartFromMonitor("Bikes")
         StringAssert.Contains("London | 22 | Red bike | Ann Lee | ref ", Log(frm))
@@ -31,7 +32,11 @@ Imports Talvavex
         Assert.IsTrue(hist.Query.Load())
         Assert.AreEqual("Red bike", hist.FldAdTitle)
         Assert.AreEqual("Ann Lee", hist.FldAccountName)
-        StringAssert.Contains("Red bike", New Net.WebClient().DownloadString(Talvavex.My.Settings.usrSearchURL & hist.FldRefNumber))
+        Dim page = New Net.WebClient().DownloadString(Talvavex.My.Settings.usrSearchURL & hist.FldRefNumber)
+        StringAssert.Contains("<h1>Red bike</h1>", page)
+        StringAssert.Contains(Net.WebUtility.HtmlEncode(description), page)
+        ' The ad is priced per month and the account wants none of the site's options.
+        StringAssert.Contains(" a month. Options: .", page)
     End Sub
 
     <Test> Public Sub SecondRunIsACopyAndAdWithoutDescriptionIsMissingAField()
@@ -84,6 +89,25 @@ Imports Talvavex
         Dim logs = Function() Talvavex.My.MyProject.Forms.frmMainMDI.MdiChildren.OfType(Of frmLog)().Count()
         Dim before = logs()
         frmMain.ThreadsCounter = 3
+
+        ' A tick that comes late still queues a campaign due in the minute it skipped.
+        Dim late = Fixtures.NewCampaign("Daily skipped minute", Today, Today.AddDays(1), Campaigns.Schedules.Daily, Now.AddMinutes(-1))
+        GetType(frmMain).GetField("_lastQueueCheck", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, Now.AddMinutes(-2))
+        tick.Invoke(frm, {Nothing, EventArgs.Empty})
+        CollectionAssert.Contains(queued, late)
+
+        ' A check that fails leaves the timer running.
+        UI.Messages.Clear()
+        Fixtures.NewCampaign("Bad time", Today, Today)
+        Fixtures.Sql("UPDATE tblCampaigns SET fldSubmissionTime = 'soon' WHERE fldTitle = 'Bad time'")
+        Try
+            tick.Invoke(frm, {Nothing, EventArgs.Empty})
+            UI.Pump(300)
+        Finally
+            Fixtures.Sql("DELETE FROM tblCampaigns WHERE fldTitle = 'Bad time'")
+        End Try
+        Assert.AreEqual(1, UI.Messages.Count)
+        Assert.IsTrue(frm._tmrController.Enabled)
         queued.Clear()
         queued.Enqueue(due(0))
         tick.Invoke(frm, {Nothing, EventArgs.Empty})

@@ -11,13 +11,7 @@ Public Module Runner
         Dim work As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "work")
         IO.Directory.CreateDirectory(work)
         IO.Directory.SetCurrentDirectory(work)
-        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Talvavex.My.Settings.dbConnection)
-            con.Open()
-            Using cmd = con.CreateCommand()
-                cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Talvavex.sql"))
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Fixtures.Sql(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Talvavex.sql")))
         IO.Directory.CreateDirectory(Talvavex.My.Settings.repositoryPath)
         Site = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ClassifiedsSite.exe") & """") With {.UseShellExecute = False})
         Threading.Thread.Sleep(1500)

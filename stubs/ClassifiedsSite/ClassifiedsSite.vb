@@ -16,6 +16,7 @@ Module SiteServer
         Public Category As String
         Public Title As String
         Public Description As String
+        Public Details As String
     End Class
 
     Private Const AddPosting As String = "cgi-bin/add_posting.pl"
@@ -23,9 +24,10 @@ Module SiteServer
     Private ReadOnly _ads As New List(Of PostedAd)
     Private _nextRef As Integer = 1001
 
-    Private ReadOnly TextFields As String() = {"first_name", "last_name", "user_email", "password", "agency", "anti_spam",
-        "user_phone", "anonymous_email", "sms_me", "skype_id", "contact_email", "other_contactable", "title", "location",
-        "postcode", "day", "month", "year", "day_end", "month_end", "year_end", "price", "youtube_url", "age", "couples"}
+    Private ReadOnly TextFields As String() = {"first_name", "last_name", "user_email", "password",
+        "user_phone", "sms_me", "skype_id", "contact_email", "other_contactable", "title", "location",
+        "postcode", "day", "month", "year", "day_end", "month_end", "year_end", "price", "youtube_url", "age"}
+    Private ReadOnly CheckFields As String() = {"agency", "anti_spam", "anonymous_email", "couples"}
     Private ReadOnly SelectFields As String() = {"house_type", "num_bedrooms", "contract_type", "room_type", "price_frequency"}
     Private ReadOnly Required As String() = {"title", "description", "user_email", "password"}
 
@@ -77,27 +79,18 @@ Module SiteServer
         End Try
     End Sub
 
-    ' Poster joins raw k=v pairs with & (no URL encoding), so this splits on & and the first =,
-    ' appends a piece without = to the previous value, and decodes %XX escapes where it can.
-    ' A body with no raw whitespace is taken as URL-encoded by a browser, so its + means a space.
+    ' A form body (application/x-www-form-urlencoded): name=value pairs joined by &, + for a space,
+    ' %XX for UTF-8 bytes. Pairs without a name are skipped.
     Private Function ReadBody(ByVal request As HttpListenerRequest) As Dictionary(Of String, String)
         Dim body As String
         Using reader As New StreamReader(request.InputStream, Encoding.UTF8)
             body = reader.ReadToEnd()
         End Using
-        If Not Regex.IsMatch(body, "\s") Then body = body.Replace("+", " ")
         Dim values As New Dictionary(Of String, String)
-        Dim lastKey As String = Nothing
-        For Each piece As String In body.Split("&"c)
+        For Each piece As String In body.Replace("+", " ").Split("&"c)
             Dim i As Integer = piece.IndexOf("="c)
-            If i < 0 Then
-                If lastKey IsNot Nothing Then values(lastKey) &= "&" & Decode(piece)
-                Continue For
-            End If
-            Dim key As String = Decode(piece.Substring(0, i)).Trim()
-            If key.Length = 0 Then Continue For
-            values(key) = Decode(piece.Substring(i + 1))
-            lastKey = key
+            If i < 1 Then Continue For
+            values(Decode(piece.Substring(0, i))) = Decode(piece.Substring(i + 1))
         Next
         Return values
     End Function
@@ -135,7 +128,9 @@ Module SiteServer
 
         Dim category As String = Value(values, "posting_cat")
         Dim ad As New PostedAd With {.RegionPath = region, .Category = category,
-            .Title = Value(values, "title"), .Description = Value(values, "description")}
+            .Title = Value(values, "title"), .Description = Value(values, "description"),
+            .Details = "Price " & Value(values, "price") & If(Value(values, "price_frequency") = "w", " a week", If(Value(values, "price_frequency") = "wcm", " a month", "")) &
+                ". Options: " & String.Join(", ", Array.FindAll(CheckFields, Function(n) Value(values, n) = "Y")) & "."}
         SyncLock _ads
             For Each existing As PostedAd In _ads
                 If existing.RegionPath = region AndAlso existing.Category = category AndAlso
@@ -157,6 +152,9 @@ Module SiteServer
         For Each name As String In TextFields
             sb.Append("<p>" & name & ": <input type=""text"" name=""" & name & """ value=""""></p>" & vbLf)
         Next
+        For Each name As String In CheckFields
+            sb.Append("<p><input type=""checkbox"" name=""" & name & """ value=""Y""> " & name & "</p>" & vbLf)
+        Next
         sb.Append("<p>description: <textarea name=""description"" rows=""6"" cols=""60""></textarea></p>" & vbLf)
         For Each name As String In SelectFields
             sb.Append("<p>" & name & ": <select name=""" & name & """>")
@@ -170,7 +168,7 @@ Module SiteServer
         sb.Append("<input type=""hidden"" name=""action"" value=""preview"">" & vbLf)
         sb.Append("<input type=""hidden"" name=""action_preview"" value=""true"">" & vbLf)
         sb.Append("<input type=""hidden"" name=""action_images"" value=""false"">" & vbLf)
-        sb.Append("<button type=""submit"" name=""submit_ad"" value=""Preview"">Preview</button>" & vbLf)
+        sb.Append("<input type=""submit"" value=""Preview""> <input type=""reset"" value=""Clear"">" & vbLf)
         sb.Append("</form>")
         Return Page("Post an ad in category " & Enc(category), sb.ToString())
     End Function
@@ -189,7 +187,7 @@ Module SiteServer
             End If
         Next
         sb.Append("<input type=""hidden"" name=""action"" value=""confirm"">" & vbLf)
-        sb.Append("<button type=""submit"">Post ad</button></form>")
+        sb.Append("<input type=""submit"" value=""Post ad""> <input type=""button"" value=""Print"" onclick=""window.print()""></form>")
         Return Page("Preview your ad", sb.ToString())
     End Function
 
@@ -198,7 +196,7 @@ Module SiteServer
             For Each ad As PostedAd In _ads
                 If CStr(ad.RefNumber) = refText Then
                     Return Page(Enc(ad.Title), "<p>Ref " & ad.RefNumber & ", " & Enc(ad.RegionPath) & ", category " &
-                        Enc(ad.Category) & "</p><p>" & Enc(ad.Description) & "</p>")
+                        Enc(ad.Category) & "</p><p>" & Enc(ad.Description) & "</p><p>" & Enc(ad.Details) & "</p>")
                 End If
             Next
         End SyncLock
