@@ -23,15 +23,16 @@ Imports Talvavex
         item.Selected = True
         UI.Pump(100)
         Dim shown = DirectCast(frm.PropGrid.SelectedObject, Accounts)
+        Dim edited = Sub() GetType(frmManageAds).GetMethod("PropGrid_PropertyValueChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.PropGrid, Nothing})
         shown.FldPhoneNumber = "0123"
-        GetType(frmManageAds).GetMethod("PropGrid_PropertyValueChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.PropGrid, Nothing})
+        edited()
         Assert.AreEqual("0123", item.SubItems(2).Text)
         ' An edit whose save fails is reported, not dropped.
         Fixtures.Sql("ALTER TABLE tblAccounts RENAME TO tblAccountsAway")
         UI.Messages.Clear()
         Try
             shown.FldPhoneNumber = "0456"
-            GetType(frmManageAds).GetMethod("PropGrid_PropertyValueChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.PropGrid, Nothing})
+            edited()
             UI.Pump(300)
         Finally
             Fixtures.Sql("ALTER TABLE tblAccountsAway RENAME TO tblAccounts")
@@ -205,16 +206,12 @@ Imports Talvavex
     End Sub
 
     <Test> Public Sub PostHistoryFiltersByFromToBothAndNeither()
-        For Each d In {Today.AddDays(-5), Today.AddDays(-2), Today.AddDays(2)}
+        For Each d In {Today.AddDays(-5), Today.AddDays(-2), Today.AddDays(1).AddHours(12), Today.AddDays(2)}
             Dim h As New PostHistory
             h.AddNew()
-            h.FldRefNumber = 900 + CInt((d - Today).TotalDays) : h.FldDate = d : h.FldAdTitle = "t" : h.FldAccountName = "a" : h.FldCamaignTitle = "c"
+            h.FldRefNumber = 900 + CInt(Math.Floor((d - Today).TotalDays)) : h.FldDate = d : h.FldAdTitle = "t" : h.FldAccountName = "a" : h.FldCamaignTitle = "c"
             h.Save()
         Next
-        Dim noon As New PostHistory
-        noon.AddNew()
-        noon.FldRefNumber = 901 : noon.FldDate = Today.AddDays(1).AddHours(12) : noon.FldAdTitle = "t" : noon.FldAccountName = "a" : noon.FldCamaignTitle = "c"
-        noon.Save()
         Dim frm As New frmPostHistory
         frm.Show()
         UI.Pump(300)
