@@ -33,9 +33,9 @@ Public Class Poster
     ''' and DocumentCompleted clears it once the page is handled; the handler picks its branch from
     ''' the first flag that is set.
     ''' </summary>
-    Private _phase1Completed As Boolean
-    Private _phase2Completed As Boolean
-    Private _phase3Completed As Boolean
+    Private _phase1Pending As Boolean
+    Private _phase2Pending As Boolean
+    Private _phase3Pending As Boolean
     Private _isRunning As Boolean
     Private _timeout As Integer
     Private _referenceID As String
@@ -199,11 +199,11 @@ Public Class Poster
         _wBrowser.ScriptErrorsSuppressed = True
         ' The flag is set after Navigate but still in time, because DocumentCompleted is raised
         ' only while DoEvents pumps messages below.
-        _phase1Completed = True
+        _phase1Pending = True
         initiateTimer()
         ' DoEvents lets timer ticks and DocumentCompleted run on this thread. The loop ends when
         ' the handler clears the flag, on timeout, or when the handler records an error.
-        While _phase1Completed
+        While _phase1Pending
             My.Application.DoEvents()
             If _increment >= _timeout Then
                 _increment = 0
@@ -226,10 +226,10 @@ Public Class Poster
     End Sub
     Private Sub Phase2()
         PreparePosting()
-        _phase2Completed = True
+        _phase2Pending = True
         initiateTimer()
 
-        While _phase2Completed
+        While _phase2Pending
             My.Application.DoEvents()
             If _increment >= _timeout Then
                 _increment = 0
@@ -253,10 +253,10 @@ Public Class Poster
         ' Posts the second form, whose fields Phase3ControlsAssigning gathered from the preview
         ' page.
         PreparePosting()
-        _phase3Completed = True
+        _phase3Pending = True
         initiateTimer()
 
-        While _phase3Completed
+        While _phase3Pending
             My.Application.DoEvents()
             If _increment >= _timeout Then
                 _increment = 0
@@ -503,7 +503,7 @@ Public Class Poster
     Private Sub _wBrowser_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles _wBrowser.DocumentCompleted
         Select Case True
             'Phase1 complete
-            Case _phase1Completed
+            Case _phase1Pending
                 ' When CheckForError returns False the flag stays set, but the error type it
                 ' recorded makes the phase loop exit.
                 If CheckForError() Then
@@ -513,10 +513,10 @@ Public Class Poster
                         _Error = "No page return PHASE I"
                         Exit Sub
                     End If
-                    _phase1Completed = False
+                    _phase1Pending = False
                 End If
                 'Phase2 complete
-            Case _phase2Completed
+            Case _phase2Pending
                 If CheckForError() Then
                     _content = Phase3ControlsAssigning()
                     If _content Is Nothing Then
@@ -524,13 +524,13 @@ Public Class Poster
                         _Error = "No page return PHASE II"
                         Exit Sub
                     End If
-                    _phase2Completed = False
+                    _phase2Pending = False
                 End If
                 'Phase3 complete
-            Case _phase3Completed
+            Case _phase3Pending
                 ' Phase3 reads the final page after its loop ends, so this branch only releases
                 ' that loop.
-                _phase3Completed = False
+                _phase3Pending = False
         End Select
 
 

@@ -329,41 +329,41 @@ Public MustInherit Class _tbPostHistory
                 Get
                     ' Unlike the where tear-off, no operand is passed here. Only the column name
                     ' and a parameter template are given.
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldRefNumber, Parameters.FldRefNumber)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldRefNumber, Parameters.FldRefNumber)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldDate() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldDate, Parameters.FldDate)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldDate, Parameters.FldDate)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldAdTitle() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldAdTitle, Parameters.FldAdTitle)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldAdTitle, Parameters.FldAdTitle)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldAccountName() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldAccountName, Parameters.FldAccountName)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldAccountName, Parameters.FldAccountName)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldCamaignTitle() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldCamaignTitle, Parameters.FldCamaignTitle)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldCamaignTitle, Parameters.FldCamaignTitle)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 

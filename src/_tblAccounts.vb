@@ -1223,82 +1223,82 @@ Public MustInherit Class _tblAccounts
                 Get
                     ' An aggregate parameter gets the column name and a fresh typed parameter,
                     ' with no operand. Further settings are made by the caller on the returned
-                    ' object. The local is named "where" but holds an AggregateParameter.
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldID, Parameters.FldID)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    ' object.
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldID, Parameters.FldID)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldFirstName() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldFirstName, Parameters.FldFirstName)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldFirstName, Parameters.FldFirstName)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldLastName() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldLastName, Parameters.FldLastName)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldLastName, Parameters.FldLastName)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldPhoneNumber() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldPhoneNumber, Parameters.FldPhoneNumber)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldPhoneNumber, Parameters.FldPhoneNumber)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldRecieveSms() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldRecieveSms, Parameters.FldRecieveSms)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldRecieveSms, Parameters.FldRecieveSms)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldEmail() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldEmail, Parameters.FldEmail)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldEmail, Parameters.FldEmail)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldPassword() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldPassword, Parameters.FldPassword)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldPassword, Parameters.FldPassword)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldAdsEmail() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldAdsEmail, Parameters.FldAdsEmail)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldAdsEmail, Parameters.FldAdsEmail)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldAdsPhoneNumber() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldAdsPhoneNumber, Parameters.FldAdsPhoneNumber)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldAdsPhoneNumber, Parameters.FldAdsPhoneNumber)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldSkype() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldSkype, Parameters.FldSkype)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldSkype, Parameters.FldSkype)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
@@ -1306,25 +1306,25 @@ Public MustInherit Class _tblAccounts
                 Get
                     ' Flag columns can be aggregated like any other column. The parameter here is
                     ' the Boolean one from Parameters.
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldHideMyInfo, Parameters.FldHideMyInfo)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldHideMyInfo, Parameters.FldHideMyInfo)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldAgent() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldAgent, Parameters.FldAgent)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldAgent, Parameters.FldAgent)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 
             Public ReadOnly Property FldAntiSpam() As AggregateParameter
                 Get
-                    Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldAntiSpam, Parameters.FldAntiSpam)
-                    Me._clause._entity.Query.AddAggregateParameter(where)
-                    Return where
+                    Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldAntiSpam, Parameters.FldAntiSpam)
+                    Me._clause._entity.Query.AddAggregateParameter(aggregate)
+                    Return aggregate
                 End Get
             End Property
 

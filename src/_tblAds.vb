@@ -751,52 +751,52 @@ Public MustInherit Class _tblAds
 				''' </summary>
 				Public ReadOnly Property FldID() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldID, Parameters.FldID)
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldID, Parameters.FldID)
 						' Registered before it is returned, so the caller only configures the
 						' returned object. A second read adds a second aggregate on the same
 						' column.
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldTitle() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldTitle, Parameters.FldTitle)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldTitle, Parameters.FldTitle)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldDescription() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldDescription, Parameters.FldDescription)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldDescription, Parameters.FldDescription)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldYouTubeURL() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldYouTubeURL, Parameters.FldYouTubeURL)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldYouTubeURL, Parameters.FldYouTubeURL)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldLocation() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldLocation, Parameters.FldLocation)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldLocation, Parameters.FldLocation)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldLocationRequired() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldLocationRequired, Parameters.FldLocationRequired)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldLocationRequired, Parameters.FldLocationRequired)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
@@ -806,73 +806,73 @@ Public MustInherit Class _tblAds
 				''' </summary>
 				Public ReadOnly Property FldPricePounds() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldPricePounds, Parameters.FldPricePounds)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldPricePounds, Parameters.FldPricePounds)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldFrequency() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldFrequency, Parameters.FldFrequency)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldFrequency, Parameters.FldFrequency)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldContractType() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldContractType, Parameters.FldContractType)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldContractType, Parameters.FldContractType)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldStartDate() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldStartDate, Parameters.FldStartDate)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldStartDate, Parameters.FldStartDate)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldEndDate() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldEndDate, Parameters.FldEndDate)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldEndDate, Parameters.FldEndDate)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldHouseType() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldHouseType, Parameters.FldHouseType)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldHouseType, Parameters.FldHouseType)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldNumOfBedrooms() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldNumOfBedrooms, Parameters.FldNumOfBedrooms)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldNumOfBedrooms, Parameters.FldNumOfBedrooms)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldRoomType() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldRoomType, Parameters.FldRoomType)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldRoomType, Parameters.FldRoomType)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
 				Public ReadOnly Property FldAge() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldAge, Parameters.FldAge)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldAge, Parameters.FldAge)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 
@@ -881,9 +881,9 @@ Public MustInherit Class _tblAds
 				''' </summary>
 				Public ReadOnly Property FldCouples() As AggregateParameter
 					Get
-						Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldCouples, Parameters.FldCouples)
-						Me._clause._entity.Query.AddAggregateParameter(where)
-						Return where			
+						Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldCouples, Parameters.FldCouples)
+						Me._clause._entity.Query.AddAggregateParameter(aggregate)
+						Return aggregate			
 					End Get
 				End Property
 

@@ -199,25 +199,25 @@ Public MustInherit Class _tblCampaignAccounts
 			''' </summary>
 			Public ReadOnly Property FldID() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldID, Parameters.FldID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldID, Parameters.FldID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldCampaignID() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldCampaignID, Parameters.FldCampaignID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldCampaignID, Parameters.FldCampaignID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldAccountID() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldAccountID, Parameters.FldAccountID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldAccountID, Parameters.FldAccountID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 

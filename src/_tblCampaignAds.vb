@@ -192,17 +192,17 @@ Public MustInherit Class _tblCampaignAds
 		
 			Public ReadOnly Property FldID() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldID, Parameters.FldID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldID, Parameters.FldID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldCampaignID() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldCampaignID, Parameters.FldCampaignID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldCampaignID, Parameters.FldCampaignID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
@@ -211,9 +211,9 @@ Public MustInherit Class _tblCampaignAds
 			''' </summary>
 			Public ReadOnly Property FldAdID() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldAdID, Parameters.FldAdID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldAdID, Parameters.FldAdID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 

@@ -344,25 +344,25 @@ Public MustInherit Class _tblCampaignSiteID
 				Get
 					' No operand is passed, unlike the where parameters; the parameter carries
 					' only the column name and its typed OleDbParameter.
-					Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldID, Parameters.FldID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldID, Parameters.FldID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldCampaignID() As AggregateParameter
 				Get
-					Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldCampaignID, Parameters.FldCampaignID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldCampaignID, Parameters.FldCampaignID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldSiteID() As AggregateParameter
 				Get
-					Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldSiteID, Parameters.FldSiteID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldSiteID, Parameters.FldSiteID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 

@@ -393,70 +393,70 @@ Public MustInherit Class _tblCampaigns
 			End Sub
 		
 			''' <summary>
-			''' The local is named where but holds an AggregateParameter; it is registered through
-			''' AddAggregateParameter, not the where list.
+			''' The new AggregateParameter is registered through AddAggregateParameter, not the where
+			''' list.
 			''' </summary>
 			Public ReadOnly Property FldID() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldID, Parameters.FldID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldID, Parameters.FldID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldTitle() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldTitle, Parameters.FldTitle)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldTitle, Parameters.FldTitle)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldDescription() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldDescription, Parameters.FldDescription)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldDescription, Parameters.FldDescription)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldStartDate() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldStartDate, Parameters.FldStartDate)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldStartDate, Parameters.FldStartDate)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldEndDate() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldEndDate, Parameters.FldEndDate)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldEndDate, Parameters.FldEndDate)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldSubmissionTime() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldSubmissionTime, Parameters.FldSubmissionTime)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldSubmissionTime, Parameters.FldSubmissionTime)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldSchedule() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldSchedule, Parameters.FldSchedule)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldSchedule, Parameters.FldSchedule)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldIntervalBetweenPosts() As MyGeneration.dOOdads.AggregateParameter
 				Get
-					Dim where As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldIntervalBetweenPosts, Parameters.FldIntervalBetweenPosts)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As MyGeneration.dOOdads.AggregateParameter = New MyGeneration.dOOdads.AggregateParameter(ColumnNames.FldIntervalBetweenPosts, Parameters.FldIntervalBetweenPosts)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 

@@ -336,25 +336,25 @@ Public MustInherit Class _tblCategories
 				Get
 					' No operand is given here; an aggregate parameter is identified only by its
 					' column and its typed parameter.
-					Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldID, Parameters.FldID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldID, Parameters.FldID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldCategory() As AggregateParameter
 				Get
-					Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldCategory, Parameters.FldCategory)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldCategory, Parameters.FldCategory)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 
 			Public ReadOnly Property FldParentID() As AggregateParameter
 				Get
-					Dim where As AggregateParameter = New AggregateParameter(ColumnNames.FldParentID, Parameters.FldParentID)
-					Me._clause._entity.Query.AddAggregateParameter(where)
-					Return where
+					Dim aggregate As AggregateParameter = New AggregateParameter(ColumnNames.FldParentID, Parameters.FldParentID)
+					Me._clause._entity.Query.AddAggregateParameter(aggregate)
+					Return aggregate
 				End Get
 			End Property
 

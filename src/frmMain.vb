@@ -231,7 +231,7 @@ Public Class frmMain
 
         ' check running campaigns
         Camp = Present()
-        Dim DifInMinutes As Double
+        Dim DaysIntoPeriod As Double
 
         If Camp.RowCount > 0 Then
             Do
@@ -243,19 +243,19 @@ Public Class frmMain
                 Select Case Camp.FldSchedule
                     Case Campaigns.Schedules.Daily
                         ' Any number Mod 1 is 0, so Daily campaigns are always due by day.
-                        DifInMinutes = Dif Mod 1
+                        DaysIntoPeriod = Dif Mod 1
                     Case Campaigns.Schedules.Weekly
-                        DifInMinutes = Dif Mod 7
+                        DaysIntoPeriod = Dif Mod 7
                     Case Campaigns.Schedules.BiWeekly
-                        DifInMinutes = Dif Mod 14
+                        DaysIntoPeriod = Dif Mod 14
                     Case Campaigns.Schedules.Monthly
                         ' Monthly is counted as a fixed 28 days, not a calendar month.
-                        DifInMinutes = Dif Mod 28
+                        DaysIntoPeriod = Dif Mod 28
                 End Select
 
-                ' DifInMinutes keeps its value from the previous row when the schedule matches
+                ' DaysIntoPeriod keeps its value from the previous row when the schedule matches
                 ' none of the cases.
-                If DifInMinutes = 0 Then
+                If DaysIntoPeriod = 0 Then
                     ' send
                     Dim cmpTime As Date = FormatDateTime(CDate(Camp.FldSubmissionTime), DateFormat.ShortTime)
                     Dim nowTime As Date = FormatDateTime(checkTime, DateFormat.ShortTime)

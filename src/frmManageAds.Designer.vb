@@ -49,7 +49,7 @@ Partial Class frmManageAds
         Me.PropGrid = New System.Windows.Forms.PropertyGrid()
         Me.conMnuPropGrid = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.CollapseAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.FoldAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExpandAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ConMnuMain.SuspendLayout()
         Me.tbarMain.SuspendLayout()
         Me.SplitContainer1.Panel1.SuspendLayout()
@@ -264,7 +264,7 @@ Partial Class frmManageAds
         '
         'conMnuPropGrid
         '
-        Me.conMnuPropGrid.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CollapseAllToolStripMenuItem, Me.FoldAllToolStripMenuItem})
+        Me.conMnuPropGrid.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CollapseAllToolStripMenuItem, Me.ExpandAllToolStripMenuItem})
         Me.conMnuPropGrid.Name = "conMnuPropGrid"
         Me.conMnuPropGrid.Size = New System.Drawing.Size(129, 48)
         '
@@ -274,11 +274,11 @@ Partial Class frmManageAds
         Me.CollapseAllToolStripMenuItem.Size = New System.Drawing.Size(128, 22)
         Me.CollapseAllToolStripMenuItem.Text = "Collapse All"
         '
-        'FoldAllToolStripMenuItem
+        'ExpandAllToolStripMenuItem
         '
-        Me.FoldAllToolStripMenuItem.Name = "FoldAllToolStripMenuItem"
-        Me.FoldAllToolStripMenuItem.Size = New System.Drawing.Size(128, 22)
-        Me.FoldAllToolStripMenuItem.Text = "Expand All"
+        Me.ExpandAllToolStripMenuItem.Name = "ExpandAllToolStripMenuItem"
+        Me.ExpandAllToolStripMenuItem.Size = New System.Drawing.Size(128, 22)
+        Me.ExpandAllToolStripMenuItem.Text = "Expand All"
         '
         'frmManageAds
         '
@@ -335,6 +335,6 @@ Partial Class frmManageAds
     Friend WithEvents PropGrid As System.Windows.Forms.PropertyGrid
     Friend WithEvents conMnuPropGrid As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents CollapseAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FoldAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExpandAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Protected WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
 End Class

@@ -6,10 +6,9 @@
 Public Class frmManageAds
     
     ''' <summary>
-    ''' Handles Shown rather than Load, so the list is filled after the window is first displayed;
-    ''' any failure goes to ErrorReport.
+    ''' Fills the list after the window is first displayed; any failure goes to ErrorReport.
     ''' </summary>
-    Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    Private Sub Form_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         Try
             Call InitializeToolBarImages()
             Call RefreshView()
@@ -276,7 +275,7 @@ Public Class frmManageAds
         PropGrid.CollapseAllGridItems()
     End Sub
 
-    Private Sub FoldAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FoldAllToolStripMenuItem.Click
+    Private Sub ExpandAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExpandAllToolStripMenuItem.Click
         PropGrid.ExpandAllGridItems()
     End Sub
 End Class

@@ -27,7 +27,7 @@ Partial Class frmPostHistory
         Me.colRef = New System.Windows.Forms.ColumnHeader
         Me.colTitle = New System.Windows.Forms.ColumnHeader
         Me.colName = New System.Windows.Forms.ColumnHeader
-        Me.colLastName = New System.Windows.Forms.ColumnHeader
+        Me.colCampaign = New System.Windows.Forms.ColumnHeader
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.toolStripTop = New System.Windows.Forms.ToolStrip
         Me.mnuSelectAll = New System.Windows.Forms.ToolStripButton
@@ -59,7 +59,7 @@ Partial Class frmPostHistory
         '
         Me.lstvHistory.BackColor = System.Drawing.SystemColors.Info
         Me.lstvHistory.CheckBoxes = True
-        Me.lstvHistory.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.colRef, Me.colTitle, Me.colName, Me.colLastName})
+        Me.lstvHistory.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.colRef, Me.colTitle, Me.colName, Me.colCampaign})
         Me.lstvHistory.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lstvHistory.FullRowSelect = True
         Me.lstvHistory.GridLines = True
@@ -85,10 +85,10 @@ Partial Class frmPostHistory
         Me.colName.Text = "Account"
         Me.colName.Width = 162
         '
-        'colLastName
+        'colCampaign
         '
-        Me.colLastName.Text = "Campaign"
-        Me.colLastName.Width = 120
+        Me.colCampaign.Text = "Campaign"
+        Me.colCampaign.Width = 120
         '
         'toolStripTop
         '
@@ -283,7 +283,7 @@ Partial Class frmPostHistory
     Friend WithEvents colRef As System.Windows.Forms.ColumnHeader
     Friend WithEvents colTitle As System.Windows.Forms.ColumnHeader
     Friend WithEvents colName As System.Windows.Forms.ColumnHeader
-    Friend WithEvents colLastName As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colCampaign As System.Windows.Forms.ColumnHeader
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents toolStripTop As System.Windows.Forms.ToolStrip
     Friend WithEvents mnuSelectAll As System.Windows.Forms.ToolStripButton

@@ -177,8 +177,8 @@ Public Class frmPostHistory
                 MessageBox.Show("Please select Advert", "Warnning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
-            Dim adID As String = My.Settings.usrSearchURL & Uri.EscapeDataString(lstvHistory.SelectedItems(0).SubItems(0).Text)
-            OpenURL(adID)
+            Dim adURL As String = My.Settings.usrSearchURL & Uri.EscapeDataString(lstvHistory.SelectedItems(0).SubItems(0).Text)
+            OpenURL(adURL)
         Catch ex As Exception
             errReporting(ex)
         End Try
