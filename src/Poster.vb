@@ -272,27 +272,22 @@ Public Class Poster
                 Exit Sub
             End If
         End While
-        Dim referenceNo As String
         ' The result is decided only by text on the final page: success, duplicate advert, or
         ' anything else.
         If _wBrowser.DocumentText.Contains("successfully") Then
 
-            referenceNo = GetRefrenceNumber(_wBrowser.DocumentText)
-
-            _referenceID = referenceNo
+            _referenceID = GetRefrenceNumber(_wBrowser.DocumentText)
             _isRunning = False
         ElseIf _wBrowser.DocumentText.Contains("Sorry, this ad is a copy of an existing ad.") Then
-            referenceNo = ""
             _referenceID = ""
             _Error = "Sorry, this ad is a copy of an existing ad."
             _ErrorType = ErrorsTypes.AD_EXIST
             _isRunning = False
 
         Else
-            referenceNo = ""
             ' For any other page, the full HTML goes into _Error while the error type stays
             ' NO_ERROR, so callers have to check PostError as well.
-            _referenceID = referenceNo : _Error = _wBrowser.DocumentText.ToString : _isRunning = False
+            _referenceID = "" : _Error = _wBrowser.DocumentText : _isRunning = False
         End If
     End Sub
 
@@ -413,7 +408,7 @@ Public Class Poster
             Return Nothing
         End If
         Dim tmptbl As New Hashtable
-        Dim TmpFldStr, TmpFldVal, TmpLocStr As String
+        Dim TmpLocStr As String
         Dim tmpFld As New Hashtable
         ' Elements that share a Name (or have none) keep the last one's value.
         For Each el As HtmlElement In _wBrowser.Document.Forms(0).GetElementsByTagName("input")
@@ -422,33 +417,21 @@ Public Class Poster
                 ' site answers with the preview step.
                 Case "action_images"
                 Case "action"
-                    TmpFldStr = "action"
-                    TmpFldVal = "preview"
-                    tmpFld(TmpFldStr) = TmpFldVal
+                    tmpFld("action") = "preview"
                 Case "action_preview"
-                    TmpFldStr = "action_preview"
-                    TmpFldVal = "true"
-                    tmpFld(TmpFldStr) = TmpFldVal
+                    tmpFld("action_preview") = "true"
                 Case Else
-                    TmpFldStr = el.GetAttribute("Name")
-                    TmpFldVal = el.GetAttribute("VALUE")
-                    tmpFld(TmpFldStr) = TmpFldVal
+                    tmpFld(el.GetAttribute("Name")) = el.GetAttribute("VALUE")
             End Select
         Next
         For Each el As HtmlElement In _wBrowser.Document.Forms(0).GetElementsByTagName("textarea")
-            TmpFldStr = el.GetAttribute("Name")
-            TmpFldVal = el.GetAttribute("VALUE")
-            tmpFld(TmpFldStr) = TmpFldVal
+            tmpFld(el.GetAttribute("Name")) = el.GetAttribute("VALUE")
         Next
         For Each el As HtmlElement In _wBrowser.Document.Forms(0).GetElementsByTagName("select")
-            TmpFldStr = el.GetAttribute("Name")
-            TmpFldVal = el.GetAttribute("VALUE")
-            tmpFld(TmpFldStr) = TmpFldVal
+            tmpFld(el.GetAttribute("Name")) = el.GetAttribute("VALUE")
         Next
         For Each el As HtmlElement In _wBrowser.Document.Forms(0).GetElementsByTagName("Button")
-            TmpFldStr = el.GetAttribute("Name")
-            TmpFldVal = el.GetAttribute("VALUE")
-            tmpFld(TmpFldStr) = TmpFldVal
+            tmpFld(el.GetAttribute("Name")) = el.GetAttribute("VALUE")
         Next
 
         ' A record value replaces the page value unless the name is unmapped. For example, "title"
@@ -473,12 +456,10 @@ Public Class Poster
             Return Nothing
         End If
         Dim tmptbl As New Hashtable
-        Dim TmpFldStr, TmpFldVal, TmpLocStr As String
+        Dim TmpLocStr As String
         Dim tmpFld As New Hashtable
         For Each el As HtmlElement In _wBrowser.Document.Forms(1).GetElementsByTagName("input")
-            TmpFldStr = el.GetAttribute("Name")
-            TmpFldVal = el.GetAttribute("VALUE")
-            tmpFld(TmpFldStr) = TmpFldVal
+            tmpFld(el.GetAttribute("Name")) = el.GetAttribute("VALUE")
         Next
 
         For Each obj In tmpFld.Keys

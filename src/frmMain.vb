@@ -257,7 +257,7 @@ Public Class frmMain
                 ' none of the cases.
                 If DaysIntoPeriod = 0 Then
                     ' send
-                    Dim cmpTime As Date = FormatDateTime(CDate(Camp.FldSubmissionTime), DateFormat.ShortTime)
+                    Dim cmpTime As Date = FormatDateTime(Camp.FldSubmissionTime, DateFormat.ShortTime)
                     Dim nowTime As Date = FormatDateTime(checkTime, DateFormat.ShortTime)
                     Dim DifInSubmissionTime As Integer = CInt(DateDiff(DateInterval.Minute, cmpTime, nowTime))
                     ' It matches when the submission minute is this one or one that has begun
@@ -274,7 +274,7 @@ Public Class frmMain
 
     Private Sub runCampaign()
         ' check threads
-        If Talvavex.frmMain.ThreadsCounter < 3 Then
+        If ThreadsCounter < 3 Then
             If _queCampaignsToRun.Count > 0 Then
                 ThreadsCounter += 1
                 ' Dequeue returns Object, so CInt unboxes the stored ID.

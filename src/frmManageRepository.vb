@@ -47,7 +47,6 @@ Public Class frmManageRepository
         Dim sRepositoryFiles As String()
         Dim sRepositoryFilename As String
         Dim sRepositoryName As String
-        Dim oItem As ListViewItem
 
         ' Files matching *.rep in the configured folder are listed by bare name, and delete and
         ' properties later pass that name to LoadByRepoName.
@@ -61,7 +60,7 @@ Public Class frmManageRepository
                 sRepositoryName = sRepositoryFilename.Substring(sRepositoryFilename.LastIndexOfAny(New Char() {"\"c, "/"c}) + 1)
                 sRepositoryName = sRepositoryName.Remove(sRepositoryName.Length - ".rep".Length)
 
-                oItem = Me.lstvDetails.Items.Add(sRepositoryName)
+                Me.lstvDetails.Items.Add(sRepositoryName)
             Next
         End If
 

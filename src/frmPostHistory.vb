@@ -143,8 +143,8 @@ Public Class frmPostHistory
             Dim count As Integer
             For Each item As ListViewItem In lstvHistory.CheckedItems
                 count += 1
-                Dim ID As Long = CInt(item.SubItems(0).Text)
-                If objPostHistory.LoadByPrimaryKey(CInt(ID)) Then
+                Dim ID As Integer = CInt(item.SubItems(0).Text)
+                If objPostHistory.LoadByPrimaryKey(ID) Then
                     With objPostHistory
                         .MarkAsDeleted()
                         .Save()
